@@ -1,0 +1,12 @@
+Public Class Help
+
+    ''' <summary>
+    ''' Sets the result that Form1's Help.ShowDialog call returns, then closes the dialog.
+    ''' </summary>
+    Private Sub OK_Button_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles OK_Button.Click
+        Me.DialogResult = System.Windows.Forms.DialogResult.OK
+        Me.Close()
+
+    End Sub
+
+End Class
