@@ -115,7 +115,7 @@ Partial Public Class Form1
 
             ' Reply layouts: networked with extended address is a 3-character prefix, the status
             ' in column 4 and the data from column 5. Networked without it is a 2-character
-            ' prefix, with the status just after the first "0". Not networked is a 1-character
+            ' prefix, the status in column 3 and the data from column 4. Not networked is a 1-character
             ' prefix, the status in column 2 and the data from column 3.
             If network_active = -1 Then
                 If extended_address_enabled = -1 Then
@@ -133,8 +133,8 @@ Partial Public Class Form1
                     End If
                 Else
                     response_prefix_string = Mid(raw_response_string, 1, 2)
-                    status_string = Mid(raw_response_string, InStr(1, raw_response_string, "0") + 1, 1)
-                    response_string = Mid(raw_response_string, InStr(1, raw_response_string, "0") + 2, Len(raw_response_string))
+                    status_string = Mid(raw_response_string, 3, 1)
+                    response_string = Mid(raw_response_string, 4, Len(raw_response_string))
                     If Len(response_string) > 3 Then
                         While (Mid(response_string, 1, 1) > "F")
                             response_string = Mid(response_string, 2, Len(response_string))

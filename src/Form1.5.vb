@@ -120,10 +120,10 @@ Partial Public Class Form1
                     Sleep(500)
 
                     read_multiple_lines(10)
-                    extended_offset = 4
+                    If extended_address_enabled = -1 Then extended_offset = 5 Else extended_offset = 4
                     axis_count = 1 '  Set axis count
-                    ' Mid from position 4 drops the first three characters, so a 7-character line
-                    ' yields its last 4.
+                    ' Mid from extended_offset drops the reply prefix and "#": "x0#4B" gives "4B", and
+                    ' "x00#4B" with extended addressing gives "4B" too.
                     BoardRevision.Text = Mid(raw_ieeprom(3), extended_offset, Len(raw_ieeprom(3)))
                     serial_number.Text = Mid(raw_ieeprom(4), extended_offset, Len(raw_ieeprom(4)))
 
@@ -261,7 +261,7 @@ Partial Public Class Form1
                     Sleep(500)
 
                     read_multiple_lines(10)
-                    extended_offset = 4
+                    If extended_address_enabled = -1 Then extended_offset = 5 Else extended_offset = 4
                     axis_count = 1
                     BoardRevision.Text = Mid(raw_ieeprom(3), extended_offset, Len(raw_ieeprom(3)))
                     serial_number.Text = Mid(raw_ieeprom(4), extended_offset, Len(raw_ieeprom(4)))
@@ -380,7 +380,7 @@ Partial Public Class Form1
 
 
                     read_multiple_lines(10)
-                    extended_offset = 4
+                    If extended_address_enabled = -1 Then extended_offset = 5 Else extended_offset = 4
                     BoardRevision.Text = Mid(raw_ieeprom(3), extended_offset, Len(raw_ieeprom(3)))
                     serial_number.Text = Mid(raw_ieeprom(4), extended_offset, Len(raw_ieeprom(4)))
 
