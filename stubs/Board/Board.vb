@@ -188,11 +188,12 @@ Module Board
     End Sub
 
     ''' <summary>
-    ''' One axis's settings back to the defaults, not programmed (65535).
+    ''' One axis's settings back to the defaults, not programmed (65535). Begin velocity (400, 500,
+    ''' 600) and stepping mode (0, 1, 2) follow the axis's place in --axes, so axes can be told apart.
     ''' </summary>
     Private Sub erase_axis(ByVal axis As Char)
-        axis_settings(axis) = {"", "AD", "65535", "400", "4000", "20", "0", "10000", "0", "0", "0", "0", "0", "0", "0", "0",
-                               "50", "10", "2", "0", "1", "0", "0", "0", "0"}
+        axis_settings(axis) = {"", "AD", "65535", CStr(400 + 100 * axes.IndexOf(axis)), "4000", "20", "0", "10000", "0", "0", "0", "0", "0", "0", "0", "0",
+                               "50", "10", "2", "0", "1", CStr(axes.IndexOf(axis)), "0", "0", "0"}
     End Sub
 
 End Module
