@@ -115,8 +115,8 @@ Partial Public Class Form1
 
             ' Reply layouts: networked with extended address is a 3-character prefix, the status
             ' in column 4 and the data from column 5. Networked without it is a 2-character
-            ' prefix, the status in column 3 and the data from column 4. Not networked is a 1-character
-            ' prefix, the status in column 2 and the data from column 3.
+            ' prefix, the status in column 3 and the data from column 4. Not networked is a
+            ' 1-character prefix, the status in column 2 and the data from column 3.
             If network_active = -1 Then
                 If extended_address_enabled = -1 Then
                     response_prefix_string = Mid(raw_response_string, 1, 3)

@@ -121,7 +121,7 @@ Module Board
         Catch ex As Exception
             reply = "?"
         End Try
-        If reply Is Nothing Then Return
+        ' #BD, #CD and #AD come back as whole lines; any other reply is a status and its data.
         If Not reply.StartsWith(reply_prefix) Then reply = reply_prefix & reply & vbCr
         Dim bytes As Byte() = Text.Encoding.ASCII.GetBytes(reply)
         write(master, bytes, New IntPtr(bytes.Length))
