@@ -22,10 +22,9 @@ Module Board
     Private Declare Function unlink Lib "libc" (ByVal path As String) As Integer
 
     Private Const O_RDWR_NOCTTY As Integer = &H102
-    ' Linux's speed codes (Bnnnn) for the rates the program scans.
-    Private ReadOnly SpeedCodes As New Dictionary(Of Integer, UInteger) From {
-        {9600, 13}, {19200, 14}, {38400, 15}, {57600, 4097}, {115200, 4098}, {230400, 4099}, {460800, 4100}}
+    ' The rates the program scans, in the order of its lists, and Linux's speed code (Bnnnn) for each.
     Private ReadOnly Rates As Integer() = {9600, 19200, 38400, 57600, 115200, 230400, 460800}
+    Private ReadOnly SpeedCodes As UInteger() = {13, 14, 15, 4097, 4098, 4099, 4100}
 
     Private baud As Integer = 9600
     Private address As Integer = 0
@@ -104,7 +103,7 @@ Module Board
     Private Sub answer(ByVal command As String)
         Dim termios(63) As Byte
         tcgetattr(terminal, termios)
-        If cfgetispeed(termios) <> SpeedCodes(baud) Then Return
+        If cfgetispeed(termios) <> SpeedCodes(Array.IndexOf(Rates, baud)) Then Return
 
         Dim address_length As Integer = If(extended, 2, 1)
         If command.Length < 1 + address_length OrElse axes.IndexOf(command(0)) < 0 Then Return
