@@ -3,6 +3,9 @@
 ' and answers the configuration commands that the program sends, keeping the settings in memory.
 '
 ' Board.exe LINK [--baud N] [--address N] [--axes LETTERS] [--type N] [--extended]
+'           [--unset LETTERS] [--stall COMMAND]
+' --unset names axes that hold no settings: their #AD lines are the bare prefix. --stall sends the
+' reply to COMMAND without its carriage return, which follows only a minute later.
 Imports System.Runtime.InteropServices
 
 Module Board
@@ -31,6 +34,8 @@ Module Board
     Private axes As String = "X"
     Private board_type As Integer = 67
     Private extended As Boolean = False
+    Private unset As String = ""
+    Private stall As String = Nothing
 
     ' Reply lines 1 to 12 of #CD, and lines 1 to 24 of #AD for each axis letter; index 0 is unused.
     Private configuration As String()
@@ -48,6 +53,8 @@ Module Board
                 Case "--axes" : i += 1 : axes = args(i).ToUpperInvariant()
                 Case "--type" : i += 1 : board_type = CInt(args(i))
                 Case "--extended" : extended = True
+                Case "--unset" : i += 1 : unset = args(i).ToUpperInvariant()
+                Case "--stall" : i += 1 : stall = args(i)
             End Select
         Next
 
@@ -122,6 +129,10 @@ Module Board
         End Try
         ' #BD, #CD and #AD come back as whole lines; any other reply is a status and its data.
         If Not reply.StartsWith(reply_prefix) Then reply = reply_prefix & reply & vbCr
+        If body.Equals(stall) Then
+            reply = reply.TrimEnd(ChrW(13))
+            Threading.Tasks.Task.Delay(60000).ContinueWith(Sub(t) write(master, {13}, New IntPtr(1)))
+        End If
         Dim bytes As Byte() = Text.Encoding.ASCII.GetBytes(reply)
         write(master, bytes, New IntPtr(bytes.Length))
     End Sub
@@ -139,7 +150,7 @@ Module Board
             Case "v1B", "v11" : Return ">0"
             Case "#BD" : Return lines(reply_prefix, {"", "BD", "0", "4B", "12345", "0", "0", "0", "0", "0", "0"})
             Case "#CD" : Return lines(reply_prefix, configuration)
-            Case "#AD" : Return lines(reply_prefix, axis_settings(axis))
+            Case "#AD" : Return lines(reply_prefix, If(unset.IndexOf(axis) < 0, axis_settings(axis), New String(24) {}))
             Case "#CE" : erase_configuration() : Return ">"
             Case "#CP" : configuration(2) = "1" : Return ">"
             Case "#AE" : erase_axis(axis) : Return ">"
