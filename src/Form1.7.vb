@@ -27,15 +27,15 @@ Partial Public Class Form1
         FileOpen(iFileNum, mylocation, OpenMode.Input)
 
         Dim programmingmodules As String = ""
-        ' The file's third field holds the axis count at save time, but it is read here only to
-        ' keep later fields in step and is then discarded.
-        Dim unused As Integer
+        ' The file's third field holds the axis count at save time, which sets how many axis
+        ' blocks follow.
+        Dim saved_axis_count As Integer
 
         ' Fields must be read in exactly the order SaveToDisk_Click writes them. Any field added,
         ' removed or moved must change both methods together.
         Input(iFileNum, ProgramBoardConfiguration.CheckState)
         Input(iFileNum, ProgramAxisConfiguration.CheckState)
-        Input(iFileNum, unused)
+        Input(iFileNum, saved_axis_count)
         ' A saved index of -1 clears the selection, but an index past the end of this list throws.
         Input(iFileNum, Radix.SelectedIndex)
         Input(iFileNum, BoardAddress.Text)
@@ -46,9 +46,9 @@ Partial Public Class Form1
         Input(iFileNum, RTOS.SelectedIndex)
         Input(iFileNum, ExtendedAddress.SelectedIndex)
 
-        ' How many axis blocks are read depends on this form's axis_count, not on the file. A file
-        ' saved with a different count loads fields into the wrong boxes or runs out of data.
-        If (axis_count >= 1) Then
+        ' How many axis blocks are read depends on the file, so a file saved with another count
+        ' still fills each axis from its own block.
+        If (saved_axis_count >= 1) Then
             Input(iFileNum, XBeginVelocity.Text)
             Input(iFileNum, XEndVelocity.Text)
             Input(iFileNum, XSlope.Text)
@@ -64,7 +64,7 @@ Partial Public Class Form1
             Input(iFileNum, XMotorMovement.SelectedIndex)
         End If
 
-        If (axis_count >= 2) Then
+        If (saved_axis_count >= 2) Then
             Input(iFileNum, YBeginVelocity.Text)
             Input(iFileNum, YEndVelocity.Text)
             Input(iFileNum, YSlope.Text)
@@ -80,7 +80,7 @@ Partial Public Class Form1
             Input(iFileNum, YMotorMovement.SelectedIndex)
         End If
 
-        If (axis_count = 3) Then
+        If (saved_axis_count = 3) Then
             Input(iFileNum, ZBeginVelocity.Text)
             Input(iFileNum, ZEndVelocity.Text)
             Input(iFileNum, ZSlope.Text)
@@ -125,7 +125,7 @@ Partial Public Class Form1
         ' is written as its enum value, 0 to 2.
         WriteLine(iFileNum, ProgramBoardConfiguration.CheckState)
         WriteLine(iFileNum, ProgramAxisConfiguration.CheckState)
-        ' LoadFromDisk_Click reads this field but does not use it.
+        ' LoadFromDisk_Click reads this field to know how many axis blocks follow.
         WriteLine(iFileNum, axis_count)
         WriteLine(iFileNum, Radix.SelectedIndex)
         WriteLine(iFileNum, BoardAddress.Text)
@@ -136,8 +136,8 @@ Partial Public Class Form1
         WriteLine(iFileNum, RTOS.SelectedIndex)
         WriteLine(iFileNum, ExtendedAddress.SelectedIndex)
 
-        ' This is the same test as "axis_count >= 1" in LoadFromDisk_Click, because the count is
-        ' an integer.
+        ' This is the same test as "saved_axis_count >= 1" in LoadFromDisk_Click, because the
+        ' count is an integer.
         If (axis_count > 0) Then
             WriteLine(iFileNum, XBeginVelocity.Text)
             WriteLine(iFileNum, XEndVelocity.Text)

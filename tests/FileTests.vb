@@ -66,4 +66,20 @@ Public Class FileTests
         End Using
     End Sub
 
+    <Fact>
+    Public Sub LoadReadsAsManyAxisBlocksAsTheFileHolds()
+        Using board As New BoardStandIn("--axes XY --type 63"), form As Form1 = ShowForm()
+            Read(form, "9600")
+            Dim path As String = IO.Path.GetFullPath("one-axis.cfg")
+            File.WriteAllLines(path, {"1", "1", "1", "0", """0""", "0", "0", """R""", """T""", "0", "0", """700""", """4000""",
+                                      """20""", """0""", """10000""", "0", """50""", """10""", """2""", """0""", """1""", "3", "0"})
+            AnswerFileDialog(path)
+            form.LoadFromDisk.PerformClick()
+
+            Assert.Equal("700", form.XBeginVelocity.Text)
+            Assert.Equal(3, form.XSteppingMode.SelectedIndex)
+            Assert.Equal("500", form.YBeginVelocity.Text)
+        End Using
+    End Sub
+
 End Class
