@@ -100,8 +100,10 @@ Partial Public Class Form1
         If wait_port(wait_port_delay) = -1 Then
 
             ' The three buffered bytes need not include the carriage return, so reading goes on
-            ' until one arrives.
+            ' until one arrives. A reply whose carriage return does not come within 150 polls
+            ' of about 1 ms counts as a timeout.
             wait_port_done = 0
+            wait_count = 150
             While (wait_port_done = 0)
                 If SerialPortBoard.BytesToRead > 0 Then
                     tempchar = ChrW(SerialPortBoard.ReadChar())
@@ -109,6 +111,12 @@ Partial Public Class Form1
                         wait_port_done = 1
                     Else
                         raw_response_string = raw_response_string & tempchar
+                    End If
+                Else
+                    Sleep(1)
+                    wait_count = wait_count - 1
+                    If wait_count = 0 Then
+                        Return 0
                     End If
                 End If
             End While
@@ -527,10 +535,12 @@ Partial Public Class Form1
     Private Sub collect_remainder_of_BD_response()
 
         ' Clearing response_string first makes the loop run at least once. Replies are read until
-        ' the data is "-2147483648", the lowest Int32 value.
+        ' the data is "-2147483648", the lowest Int32 value, or until a reply times out.
         response_string = ""
         While (response_string <> "-2147483648")
-            GetResponse()
+            If GetResponse() = 0 Then
+                Exit While
+            End If
         End While
 
     End Sub

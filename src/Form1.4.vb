@@ -312,7 +312,7 @@ Partial Public Class Form1
                         'board doesn't need to be programmed
                         AxisProgrammed.Text = "N/A"
                         LED.SelectedIndex = 0
-                        ad_foundy = 0
+                        ad_foundz = 0
                         ZBeginVelocity.Text = "N/A"
                         ZEndVelocity.Text = "N/A"
                         ZSlope.Text = "N/A"

@@ -127,10 +127,10 @@ Partial Public Class Form1
                     BoardRevision.Text = Mid(raw_ieeprom(3), extended_offset, Len(raw_ieeprom(3)))
                     serial_number.Text = Mid(raw_ieeprom(4), extended_offset, Len(raw_ieeprom(4)))
 
-                    ' String comparison, not numeric: "4B" passes, but "10A" fails because "1"
-                    ' sorts before "4". axis_count was set to 1 just above, so that part of the
-                    ' test always holds.
-                    If (axis_count > 0 And BoardRevision.Text >= "4A" And board_type < 60) Then
+                    ' The leading number decides first, so "10A" passes; for revision 4 the
+                    ' string comparison decides, so "4B" passes and "4" does not. axis_count was
+                    ' set to 1 just above, so that part of the test always holds.
+                    If (axis_count > 0 And (Val(BoardRevision.Text) > 4 Or BoardRevision.Text >= "4A") And board_type < 60) Then
                         ' Revision 4A and later boards report codes below 60, which are mapped to
                         ' the 60-based codes here. For example, 12 becomes 63 and 21 becomes 64.
                         ' Codes not listed stay below 60 and later get the older-controller
@@ -267,7 +267,7 @@ Partial Public Class Form1
                     serial_number.Text = Mid(raw_ieeprom(4), extended_offset, Len(raw_ieeprom(4)))
 
 
-                    If (axis_count > 0 And BoardRevision.Text >= "4A" And board_type < 60) Then
+                    If (axis_count > 0 And (Val(BoardRevision.Text) > 4 Or BoardRevision.Text >= "4A") And board_type < 60) Then
                         If board_type = 18 Then
                             board_type = 62
                         ElseIf board_type = 0 Then
@@ -386,7 +386,7 @@ Partial Public Class Form1
 
                     axis_count = 1
 
-                    If (axis_count > 0 And BoardRevision.Text >= "4A" And board_type < 60) Then
+                    If (axis_count > 0 And (Val(BoardRevision.Text) > 4 Or BoardRevision.Text >= "4A") And board_type < 60) Then
                         If board_type = 18 Then
                             board_type = 62
                         ElseIf board_type = 0 Then
@@ -766,6 +766,8 @@ Partial Public Class Form1
 
             Catch ex As Exception
                 MessageBox.Show("Could NOT Open COM Port for board communications")
+                ' found_board stays 0, so the caller reports that no board was found.
+                Exit Sub
 
             End Try
 

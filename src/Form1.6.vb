@@ -40,9 +40,8 @@ Partial Public Class Form1
         If UserBaudRate.SelectedItem = "" Then
 
             ' The scan runs only when no baud rate is picked; with a rate picked, the read goes
-            ' straight to that rate. Each scan step writes its rate into UserBaudRate, so a scan
-            ' that finds nothing leaves 460800 selected and the next click reads at that rate
-            ' without scanning.
+            ' straight to that rate. Each scan step writes its rate into UserBaudRate, and a scan
+            ' that fails clears it again, so the next click scans anew.
             ProgramStatus.Text = "Starting Scan for Board"
 
             'Blank out the old values found in the Board and Axis(es) Programmer
@@ -137,8 +136,8 @@ Partial Public Class Form1
             find_baud = 0
 
             scan = 0
-            ' The loop ends only when a board is found (scan = 1) or through the Exit Sub once
-            ' find_baud passes 6, so at most seven rates are tried.
+            ' The loop ends only when a board is found (scan = 1), or through an Exit Sub once
+            ' find_baud passes 6 or the port fails to open, so at most seven rates are tried.
             While (scan = 0)
 
                 'select next baudrate
@@ -158,6 +157,8 @@ Partial Public Class Form1
                     UserBaudRate.SelectedItem = "460800"
                 Else
                     ProgramStatus.Text = "Board NOT found, Operation Complete"
+                    SerialPortBoard.Close()
+                    UserBaudRate.SelectedIndex = -1
                     Beep()
                     Sleep(400)
                     Beep()
@@ -169,14 +170,15 @@ Partial Public Class Form1
                 SerialPortBoard.BaudRate = UserBaudRate.SelectedItem
 
                 ' The port is opened on the first pass only; later passes change BaudRate on the
-                ' port that is already open. A failed Open only shows a message, and the loop
-                ' carries on.
+                ' port that is already open. A failed Open shows a message and ends the read.
                 If ((scan = 0) And (Not SerialPortBoard.IsOpen)) Then
                     If Not SerialPortBoard.IsOpen Then
                         Try
                             SerialPortBoard.Open()
                         Catch ex As Exception
                             MessageBox.Show("Could NOT Open COM Port for board communications") 'Required when the COM Port is incorrectly 
+                            UserBaudRate.SelectedIndex = -1
+                            Exit Sub
                         End Try
                     End If
                 End If
@@ -271,6 +273,7 @@ Partial Public Class Form1
                     SerialPortBoard.Open()
                 Catch ex As Exception
                     MessageBox.Show("Could NOT Open COM Port for board communications") 'Required when the COM Port is incorrectly 
+                    Exit Sub
                 End Try
             End If
 
@@ -461,6 +464,7 @@ Partial Public Class Form1
                     SerialPortBoard.Open()
                 Catch ex As Exception
                     MessageBox.Show("Could NOT Open COM Port for board communications") 'Required when the COM Port is incorrectly 
+                    Exit Sub
                 End Try
             End If
 

@@ -1,3 +1,4 @@
+Imports System.IO
 Imports Xunit
 
 Public Class ReadTests
@@ -81,6 +82,30 @@ Public Class ReadTests
             Assert.Equal("No Board Found", form.ProgramStatus.Text)
             Assert.False(form.LoadFromDisk.Enabled)
             Assert.False(form.SaveToDisk.Enabled)
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub AReplyWhoseEndNeverComesIsDroppedAndTheReadGoesOn()
+        Using board As New BoardStandIn("--stall v9"), form As Form1 = ShowForm()
+            Dim clock As Stopwatch = Stopwatch.StartNew()
+            Read(form, "9600")
+            Assert.InRange(clock.Elapsed.TotalSeconds, 0, 40)
+            Assert.Equal("Operation Complete", form.ProgramStatus.Text)
+            Assert.Equal("SSMicroMC", form.BoardType.Text)
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub APortThatCannotBeOpenedIsReportedAndNothingIsSent()
+        Using board As New BoardStandIn(""), form As Form1 = ShowForm()
+            File.Delete("COM1")
+            AnswerDialog(Sub(dialog) dialog.Close())
+            Read(form)
+            AnswerDialog(Sub(dialog) dialog.Close())
+            Read(form, "9600")
+            Assert.Equal("No Board Found", form.ProgramStatus.Text)
+            Assert.Empty(board.Log)
         End Using
     End Sub
 

@@ -1,3 +1,4 @@
+Imports System.IO
 Imports Xunit
 
 Public Class WriteEraseTests
@@ -74,6 +75,33 @@ Public Class WriteEraseTests
             form.EraseConfiguration.PerformClick()
             Assert.Equal("No Board Found", form.ProgramStatus.Text)
             Assert.DoesNotContain(board.Log, Function(command) command.Contains("#C") OrElse command.Contains("#A"))
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub WriteOnAThreeAxisBoardSkipsOnlyTheAxisThatHoldsNoSettings()
+        Using board As New BoardStandIn("--axes XYZ --type 64 --unset Z"), form As Form1 = ShowForm()
+            Read(form, "9600")
+            Assert.Equal("N/A", form.ZBeginVelocity.Text)
+            form.WriteConfiguration.PerformClick()
+            Assert.Contains("Y0#AP", board.Log)
+            Assert.DoesNotContain("Z0#AS0,N/A", board.Log)
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub WriteAndEraseOnAPortThatCannotBeOpenedReportItAndSendNothing()
+        Using board As New BoardStandIn(""), form As Form1 = ShowForm()
+            Read(form, "9600")
+            File.Delete("COM1")
+            Dim sent As Integer = board.Log.Count
+            AnswerDialog(Sub(dialog) dialog.Close())
+            form.WriteConfiguration.PerformClick()
+            Assert.NotEqual("Operation Complete", form.ProgramStatus.Text)
+            AnswerDialog(Sub(dialog) dialog.Close())
+            form.EraseConfiguration.PerformClick()
+            Assert.NotEqual("Operation Complete", form.ProgramStatus.Text)
+            Assert.Equal(sent, board.Log.Count)
         End Using
     End Sub
 
