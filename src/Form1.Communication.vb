@@ -17,7 +17,7 @@ Partial Public Class Form1
     ''' <summary>
     ''' Stops the timer on the first tick, so each Sleep call ends after a single interval.
     ''' </summary>
-    Private Sub Timer1_Tick_1(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Timer1.Tick
+    Private Sub Timer1_Tick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Timer1.Tick
         sleep_done = 1
         Timer1.Enabled = 0
     End Sub

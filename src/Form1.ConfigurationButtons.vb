@@ -6,7 +6,7 @@ Imports Microsoft.Win32
 Partial Public Class Form1
     Inherits System.Windows.Forms.Form
 
-#Region "Configureation Programmer Controls"
+#Region "Configuration Programmer Controls"
 
     '************************************************************
     '** READ Current Board Configuration Parameters Click Area **
@@ -219,7 +219,7 @@ Partial Public Class Form1
 
         ' Runs whether or not the scan ran. The status block below uses found_board and
         ' selrodor_parameters_read as they stand after this call.
-        read_confirguration()
+        read_configuration()
 
         '--- No Board FOUND After Reading Current Configuration ------------
         If found_board = 0 Then
@@ -421,7 +421,7 @@ Partial Public Class Form1
             ' fresh read so the form shows what the board now holds.
             RawSendCommand("GGf999", -1)
             Sleep(500)
-            read_confirguration()
+            read_configuration()
             ProgramStatus.Text = "Operation Complete"
             Beep()
             selrodor_parameters_read = -1
@@ -801,7 +801,7 @@ Partial Public Class Form1
             selrodor_parameters_read = -1
             ' Reading again after the write refills the form from the board, so it shows what was
             ' actually stored.
-            read_confirguration()
+            read_configuration()
         ElseIf selrodor_parameters_read = 0 And found_board > 0 Then
             ProgramStatus.Text = "No Read Operation Performed!"
             Beep()

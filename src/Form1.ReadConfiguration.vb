@@ -5,7 +5,7 @@ Partial Public Class Form1
     ''' Reads board and axis settings from the connected board and fills the form. Returns
     ''' selrodor_parameters_read: True once a supported board type has been read, 0 otherwise.
     ''' </summary>
-    Private Function read_confirguration()
+    Private Function read_configuration()
 
         'reset parameters read to false
         ProgramStatus.Text = "Reading SELRODOR Configuration"
