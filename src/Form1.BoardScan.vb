@@ -754,10 +754,10 @@ Partial Public Class Form1
         ' ArgumentNullException.
         SerialPortBoard.PortName = COMPort.SelectedItem
         ' ReadLine and WriteLine on this port use carriage return as the line terminator.
-        SerialPortBoard.NewLine() = Chr(13)
+        SerialPortBoard.NewLine = Chr(13)
         ' An empty or non-numeric speed gives 0 from Val, and BaudRate rejects 0 with
         ' ArgumentOutOfRangeException.
-        SerialPortBoard.BaudRate() = Val(UserBaudRate.SelectedItem)
+        SerialPortBoard.BaudRate = Val(UserBaudRate.SelectedItem)
 
         If Not (SerialPortBoard.IsOpen) Then
 

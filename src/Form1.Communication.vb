@@ -45,7 +45,7 @@ Partial Public Class Form1
     ''' </summary>
     Private Function wait_port(ByVal Count As Int32) As Int32
         wait_count = Count
-        While ((SerialPortBoard.BytesToRead() < 3))
+        While (SerialPortBoard.BytesToRead < 3)
             Sleep(1)
             wait_count = wait_count - 1
             If wait_count = 0 Then

@@ -26,7 +26,6 @@ Partial Public Class Form1
         Dim iFileNum As Integer = FreeFile()
         FileOpen(iFileNum, mylocation, OpenMode.Input)
 
-        Dim programmingmodules As String = ""
         ' The file's third field holds the axis count at save time, which sets how many axis
         ' blocks follow.
         Dim saved_axis_count As Integer
